@@ -124,7 +124,7 @@ Public Class Main
             '+VERSION=dxtlyzm-20110304-Linkit5.1,4582 Bytes
             '01234567890123456789012345678901234567890123
             Dim p As Integer = msg.IndexOf("dxtlyzm")
-            Dim e As Integer = msg.IndexOf("link")
+            Dim e As Integer = msg.IndexOf("link", StringComparison.OrdinalIgnoreCase)
             ' p + 8 skips "dxtlyzm" and the character after it. The text then ends one character
             ' before "link". If either marker is missing, IndexOf gives -1 and Substring can
             ' throw.

@@ -16,7 +16,7 @@ Public Class BluetoothModule
     Public AutoIdle As String = "1"
     Public Name As String = "BT-MODULE"
     Public ReadOnly Address As String = "00158300A1B2"
-    Public ReadOnly Version As String = "dxtlyzm-20120518-linkit5.2,4600 Bytes"
+    Public Version As String = "dxtlyzm-20120518-linkit5.2,4600 Bytes"
     Public ReadOnly PowerClass As String = "2"
     Public Role As String = "0"
     Public Password As String = "1234"

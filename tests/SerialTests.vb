@@ -35,6 +35,11 @@ Public Class SerialTests
             Assert.Equal("BT-DXT", m.Name)
             Assert.False(f.boxRead.Visible)
             AssertButtonsEnabled(f)
+
+            ' The reply's documented form has the marker with a capital letter.
+            m.Version = "dxtlyzm-20120518-Linkit5.2,4600 Bytes"
+            Assert.Equal({"藍芽模組狀態"}, Read(f))
+            Assert.Equal("20120518", f.txtVer.Text)
         End Using
     End Sub
 
