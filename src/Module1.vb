@@ -17,7 +17,7 @@ Module Module1
             Do
                 If Rs232.BytesToRead > Count Then '更改數值盡量取得總回傳字串
                     System.Threading.Thread.Sleep(Delay) '更改數值盡量取得總回傳字串
-                    Cmd = Rs232.ReadExisting
+                    Cmd &= Rs232.ReadExisting
                     If Rs232.BytesToRead = 0 Then Exit Do
                 End If
 
