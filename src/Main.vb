@@ -76,6 +76,7 @@ Public Class Main
 
         Catch ex As Exception
             boxRead.Visible = False
+            Rs232.Close()
             MessageBox.Show(ex.Message, "讀取藍芽模組參數", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -320,6 +321,7 @@ Public Class Main
                 Rs232.Close()
 
             Catch ex As Exception
+                Rs232.Close()
                 MessageBox.Show(ex.Message, "清除", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If

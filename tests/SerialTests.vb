@@ -44,12 +44,18 @@ Public Class SerialTests
     End Sub
 
     <Fact>
-    Public Sub ReadReportsASilentPortAndAPortThatCannotOpen()
+    Public Sub ReadReportsASilentPortABadReplyAndAPortThatCannotOpen()
         Using m As New BluetoothModule With {.Silent = True}, f = Shown(m.PortName)
             Assert.Equal({ReadTitle}, Read(f))
             Assert.Equal("", f.txtLADDR.Text)
             Assert.Equal("1", m.AutoIdle)
             AssertButtonsEnabled(f)
+
+            ' A version without its markers stops the read, which still closes the port.
+            m.Silent = False
+            m.Version = "5.2,4600 Bytes"
+            Assert.Equal({ReadTitle}, Read(f))
+            Assert.False(Rs232.IsOpen)
 
             f.cboCom.Text = "/dev/no-such-port"
             Assert.Equal({ReadTitle}, Read(f))
