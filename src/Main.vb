@@ -19,8 +19,10 @@ Public Class Main
     End Sub
 
     Private Sub Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        My.Settings.FormX = Me.Location.X
-        My.Settings.FormY = Me.Location.Y
+        ' A minimized window sits off-screen, so its normal position is saved instead.
+        Dim p As Point = If(Me.WindowState = FormWindowState.Minimized, Me.RestoreBounds.Location, Me.Location)
+        My.Settings.FormX = p.X
+        My.Settings.FormY = p.Y
         My.Settings.ComPort = cboCom.Text
         My.Settings.Save()
     End Sub
