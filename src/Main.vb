@@ -85,8 +85,8 @@ Public Class Main
         closeStatus()
     End Sub
     Private Sub btnAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbout.Click
-        Dim flg As New About
-        flg.ShowDialog()
+        Dim frm As New About
+        frm.ShowDialog()
     End Sub
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Me.Close()
